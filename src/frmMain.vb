@@ -95,7 +95,12 @@ Public Class frmMain
         rtbMonitor.Text = CStr(IntBaudRt)
 
         With SerialPort1
-            .ParityReplace = 59
+            ' Mono's SerialPort does not implement these two setters.
+            Try
+                .ParityReplace = 59
+                .ReceivedBytesThreshold = 1
+            Catch ex As NotImplementedException
+            End Try
 
             .PortName = tscboPorts.Text
             .BaudRate = IntBaudRt
@@ -104,7 +109,6 @@ Public Class frmMain
             .StopBits = StopBits.One
             .Handshake = Handshake.None
             .RtsEnable = False
-            .ReceivedBytesThreshold = 1
             .NewLine = vbCr
 
             'ReadTimeout = baudrate on Arduino Nano being used

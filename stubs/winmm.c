@@ -1,0 +1,34 @@
+/* Stand-in for the gamepad and winmm.dll's joyGetPosEx: there is no gamepad here.
+   Built as libwinmm.so, which Mono loads for Lib "winmm.dll". The stick, buttons and hat
+   are read on each call from the plain text file that JOYSTICK names: nine integers,
+   dwXpos dwYpos dwZpos dwTpos dwUpos dwVpos dwButtons dwButtonNumber dwPOV. */
+#include <stdio.h>
+#include <stdlib.h>
+
+#define JOYERR_NOERROR 0
+#define JOYERR_UNPLUGGED 167
+
+/* The eleven fields of frmMain's JOYINFOEX, and nothing past them. */
+typedef struct {
+    int dwSize, dwFlags;
+    int values[9];
+} JOYINFOEX;
+
+int joyGetPosEx(int uJoyID, JOYINFOEX *pji)
+{
+    int values[9];
+    const char *path = getenv("JOYSTICK");
+    FILE *file = path && uJoyID == 0 ? fopen(path, "r") : NULL;
+    int count = 0;
+
+    if (file == NULL)
+        return JOYERR_UNPLUGGED;
+    while (count < 9 && fscanf(file, "%d", &values[count]) == 1)
+        count++;
+    fclose(file);
+    if (count < 9)
+        return JOYERR_UNPLUGGED;
+    for (count = 0; count < 9; count++)
+        pji->values[count] = values[count];
+    return JOYERR_NOERROR;
+}
