@@ -196,9 +196,9 @@ Public Class frmMain
 
         lblHat.Text = "Hat = " & (Joypos1.dwPOV / 100).ToString
 
-        ' dwPOV is in hundredths of a degree, so 9000 shows as 90. This test compares formatted
-        ' text, so only a raw 65536 matches.
-        If lblHat.Text = "Hat = 655.36" Then
+        ' dwPOV is in hundredths of a degree, so 9000 shows as 90. A centered hat reads 65535
+        ' (JOY_POVCENTERED).
+        If lblHat.Text = "Hat = 655.35" Then
             lblHat.Text = "Hat = Centered"
         End If
 

@@ -118,6 +118,10 @@ Public Class FrmMainTests
         Assert.Equal("V = 6", form.lblVaxis.Text)
         Assert.Equal("Button Number = 16", form.btnNumber.Text)
         Assert.Equal("Number Of Buttons" & vbCrLf & "Pressed = 1", form.lblNumBtns.Text)
+
+        SetGamepad(10000, 50000)
+
+        Assert.True(WaitFor(Function() form.lblHat.Text = "Hat = Centered"))
     End Sub
 
     <Fact>
