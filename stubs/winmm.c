@@ -4,6 +4,7 @@
    dwXpos dwYpos dwZpos dwTpos dwUpos dwVpos dwButtons dwButtonNumber dwPOV. */
 #include <stdio.h>
 #include <stdlib.h>
+#include <string.h>
 
 #define JOYERR_NOERROR 0
 #define JOYERR_UNPLUGGED 167
@@ -28,7 +29,6 @@ int joyGetPosEx(int uJoyID, JOYINFOEX *pji)
     fclose(file);
     if (count < 9)
         return JOYERR_UNPLUGGED;
-    for (count = 0; count < 9; count++)
-        pji->values[count] = values[count];
+    memcpy(pji->values, values, sizeof values);
     return JOYERR_NOERROR;
 }

@@ -119,7 +119,7 @@ Public Class FrmMainTests
         Assert.Equal("Button Number = 16", form.btnNumber.Text)
         Assert.Equal("Number Of Buttons" & vbCrLf & "Pressed = 1", form.lblNumBtns.Text)
 
-        SetGamepad(10000, 50000)
+        SetGamepad(10000, 50000) ' and the hat centered
 
         Assert.True(WaitFor(Function() form.lblHat.Text = "Hat = Centered"))
     End Sub
