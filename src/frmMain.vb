@@ -26,6 +26,8 @@ Public Class frmMain
         Dim dwButtons As Integer
         Dim dwButtonNumber As Integer
         Dim dwPOV As Integer
+        Dim dwReserved1 As Integer
+        Dim dwReserved2 As Integer
     End Structure
 
     Public Joypos1 As JOYINFOEX
@@ -73,7 +75,7 @@ Public Class frmMain
 
         'set up JoyGetPosEx
         Me.Text = "Working JoyGetPosEx"
-        Joypos1.dwSize = 64 'size of structure
+        Joypos1.dwSize = 52 'size of structure
         ' &HFF is JOY_RETURNALL, which asks for every field.
         Joypos1.dwFlags = &HFF  'select information to return
 
