@@ -177,9 +177,11 @@ Public Class frmMain
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
-        ' Joystick 0 is read. The return code is not checked, so on failure Joypos1 keeps its
-        ' previous values.
-        joyGetPosEx(0, Joypos1)
+        ' Joystick 0 is read. On failure (no gamepad) the tick ends here, so no command is worked
+        ' out from zero or stale values.
+        If joyGetPosEx(0, Joypos1) <> 0 Then
+            Exit Sub
+        End If
 
         lblYaxis.Text = "Y =   " & (Joypos1.dwYpos.ToString - 32767)
         lblTaxis.Text = "T = " & (Joypos1.dwTpos.ToString - 32767)
@@ -200,7 +202,7 @@ Public Class frmMain
 
         ' dwPOV is in hundredths of a degree, so 9000 shows as 90. A centered hat reads 65535
         ' (JOY_POVCENTERED).
-        If lblHat.Text = "Hat = 655.35" Then
+        If Joypos1.dwPOV = 65535 Then
             lblHat.Text = "Hat = Centered"
         End If
 
@@ -333,8 +335,8 @@ Public Class frmMain
 
         rtbConvert.Text = "To Arduino;  " & strDirection & vbCrLf & intStickX & " and " & intStickY
 
-        ' charOldCmd changes only after Write succeeds. If the write fails, the same command is
-        ' tried again on the next tick.
+        ' charOldCmd changes only after Write succeeds. If the write fails, polling stops, so the
+        ' box is shown once, and the same command is tried again when Initialize starts it.
         Try
 
             'only send out data if it changed
@@ -358,6 +360,7 @@ Public Class frmMain
 
         Catch ex As Exception
 
+            Timer1.Enabled = False
             MessageBox.Show(ex.Message + " Open Port Before Proceeding")
 
         End Try

@@ -103,6 +103,36 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
+    Public Sub DriveSendsNothingWithoutAGamepad()
+        File.Delete(JoystickPath)
+        form.tsbInit.PerformClick()
+
+        WaitFor(Function() False, 1)
+        Assert.Equal("", Received())
+    End Sub
+
+    <Fact>
+    Public Sub AFailedWriteIsShownOnceAndStopsPolling()
+        form.tsbInit.PerformClick()
+        form.SerialPort1.Close() ' as when the Arduino is unplugged
+        Dim boxes = 0
+        ' Closes the message box that a failed write shows, from within its modal loop.
+        Dim closer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(open) open IsNot form).ToList()
+                                        boxes += 1
+                                        box.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+
+        WaitFor(Function() False, 1)
+        closer.Dispose()
+        Assert.Equal(1, boxes)
+        Assert.False(form.Timer1.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub TheReadoutShowsTheAxesButtonsAndHat()
         File.WriteAllText(JoystickPath, "1 10000 3 50000 5 6 16 1 9000")
         form.tsbInit.PerformClick()
