@@ -86,10 +86,11 @@ Public Class frmMain
     Private Sub tsbInit_Click(sender As Object, e As EventArgs) Handles tsbInit.Click
 
         If tscboPorts.Text = "" Then
-            tscboPorts.Text = MsgBox("There Are No Listed Comm Ports")
+            MsgBox("There Are No Listed Comm Ports")
+            Exit Sub
         End If
 
-        If tscboBaud.Text = "" Then
+        If Not IsNumeric(tscboBaud.Text) Then
             tscboBaud.Text = "115200"
         End If
 
@@ -159,13 +160,13 @@ Public Class frmMain
 
     Private Sub ReceivedText(ByVal [text] As String)
 
-        ' DataReceived runs off the UI thread. The text is marshalled back with Invoke before
-        ' rtbMonitor is touched.
+        ' DataReceived runs off the UI thread. The text is marshalled back with BeginInvoke before
+        ' rtbMonitor is touched; Close waits for that thread, so it must not wait for the UI thread.
         If Me.rtbMonitor.InvokeRequired Then
 
             Dim x As New SetTextCallback(AddressOf ReceivedText)
 
-            Invoke(x, New Object() {(text)})
+            BeginInvoke(x, New Object() {(text)})
 
         Else
 
@@ -369,9 +370,9 @@ Public Class frmMain
 
     Private Sub txtTimerInt_TextChanged(sender As Object, e As EventArgs) Handles txtTimerInt.TextChanged
 
-        If txtTimerInt.Text = "" Then
+        If Not IsNumeric(txtTimerInt.Text) OrElse CInt(txtTimerInt.Text) < 1 Then
             ' Assigning the text raises TextChanged again, and that second pass takes the Else
-            ' branch. An empty box becomes 100 ms.
+            ' branch. An empty box, text that is no number, or a number below 1 becomes 100 ms.
             txtTimerInt.Text = 100
             Timer1.Interval = CInt(txtTimerInt.Text)
         Else

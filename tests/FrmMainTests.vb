@@ -169,6 +169,9 @@ Public Class FrmMainTests
         Control.CheckForIllegalCrossThreadCalls = True
         Dim raiser As New Thread(Sub() onDataReceived.Invoke(form.SerialPort1, {args}))
         raiser.Start()
+        ' The .NET Framework's Close waits on the UI thread for this thread to end, so it must end
+        ' without the UI thread's help.
+        Assert.True(raiser.Join(5000))
 
         ' The first line is the command sent; the Arduino's echo of it follows.
         Assert.True(WaitFor(Function() Not raiser.IsAlive AndAlso form.rtbMonitor.Lines.Count(Function(line) line.StartsWith("F")) = 2))
@@ -191,13 +194,16 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub DelaySetsThePollIntervalAndAnEmptyBoxBecomes100()
+    Public Sub DelaySetsThePollIntervalAndAnEmptyOrBadBoxBecomes100()
         form.txtTimerInt.Text = "500"
         Assert.Equal(500, form.Timer1.Interval)
 
-        form.txtTimerInt.Text = ""
+        For Each typed In {"", "x", "0"}
+            form.txtTimerInt.Text = typed
 
-        Assert.Equal("100", form.txtTimerInt.Text)
-        Assert.Equal(100, form.Timer1.Interval)
+            Assert.Equal("100", form.txtTimerInt.Text)
+            Assert.Equal(100, form.Timer1.Interval)
+            form.txtTimerInt.Text = "500"
+        Next
     End Sub
 End Class
