@@ -174,7 +174,7 @@ Public Class FrmMainTests
         Assert.True(raiser.Join(5000))
 
         ' The first line is the command sent; the Arduino's echo of it follows.
-        Assert.True(WaitFor(Function() Not raiser.IsAlive AndAlso form.rtbMonitor.Lines.Count(Function(line) line.StartsWith("F")) = 2))
+        Assert.True(WaitFor(Function() form.rtbMonitor.Lines.Count(Function(line) line.StartsWith("F")) = 2))
     End Sub
 
     <Fact>
