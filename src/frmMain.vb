@@ -184,8 +184,8 @@ Public Class frmMain
             Exit Sub
         End If
 
-        lblYaxis.Text = "Y =   " & (Joypos1.dwYpos.ToString - 32767)
-        lblTaxis.Text = "T = " & (Joypos1.dwTpos.ToString - 32767)
+        lblYaxis.Text = "Y =   " & (Joypos1.dwYpos - 32767)
+        lblTaxis.Text = "T = " & (Joypos1.dwTpos - 32767)
         ' The value must stay within the 0 to 65536 range set in Load.
         ProgressBar1.Value = Joypos1.dwYpos
 
@@ -215,7 +215,7 @@ Public Class frmMain
 
         'dwYpos between 0 and 65,536; 32767 mid point
         'convert to - # to the left and + number to the right
-        dblX = System.Math.Round(Joypos1.dwYpos)
+        dblX = Joypos1.dwYpos
 
         'shorten +/- 32
         If dblX > -1 Then
@@ -243,7 +243,7 @@ Public Class frmMain
         Dim dblY As Integer
 
         'dwTpos between 0 and 65,536; 32767 mid point
-        dblY = System.Math.Round(Joypos1.dwTpos)
+        dblY = Joypos1.dwTpos
 
         'shorten +/- 32
         If dblY > -1 Then
