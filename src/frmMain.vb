@@ -211,60 +211,60 @@ Public Class frmMain
 
         '----calibrate joystick for left and right
 
-        Dim dblX As Integer
+        Dim intX As Integer
 
         'dwYpos between 0 and 65,536; 32767 mid point
         'convert to - # to the left and + number to the right
-        dblX = Joypos1.dwYpos
+        intX = Joypos1.dwYpos
 
         'shorten +/- 32
-        If dblX > -1 Then
+        If intX > -1 Then
             ' Any reading from 0 to 20000 becomes -32. The later checks skip -32, so they only see
             ' readings above 20000. For example, raw 10000 gives -32, 30000 gives 0 and 50000
             ' gives 32.
-            If dblX > 20000 Then
+            If intX > 20000 Then
             Else
-                dblX = -32
+                intX = -32
             End If
         End If
 
         'middle range on x axis
-        If dblX > 20000 Then
-            If dblX > 40000 Then
+        If intX > 20000 Then
+            If intX > 40000 Then
             Else
-                dblX = 0
+                intX = 0
             End If
         End If
 
-        If dblX > 40000 Then
-            dblX = 32
+        If intX > 40000 Then
+            intX = 32
         End If
 
-        Dim dblY As Integer
+        Dim intY As Integer
 
         'dwTpos between 0 and 65,536; 32767 mid point
-        dblY = Joypos1.dwTpos
+        intY = Joypos1.dwTpos
 
         'shorten +/- 32
-        If dblY > -1 Then
+        If intY > -1 Then
             ' Same three bands as the X axis: 0-20000 gives -32, 20001-40000 gives 0, above 40000
             ' gives 32.
-            If dblY > 20000 Then
+            If intY > 20000 Then
             Else
-                dblY = -32
+                intY = -32
             End If
         End If
 
         'middle range on y axis
-        If dblY > 20000 Then
-            If dblY > 40000 Then
+        If intY > 20000 Then
+            If intY > 40000 Then
             Else
-                dblY = 0
+                intY = 0
             End If
         End If
 
-        If dblY > 40000 Then
-            dblY = 32
+        If intY > 40000 Then
+            intY = 32
         End If
 
 
@@ -275,8 +275,8 @@ Public Class frmMain
         Dim strDirection As String = ""
 
         ' Negating flips the sign, so a low raw reading becomes +32 here.
-        intStickX = dblX * -1
-        intStickY = dblY * -1
+        intStickX = intX * -1
+        intStickY = intY * -1
 
         ' The nine checks cover every pairing of -32, 0 and 32, so charCmd is always set on each
         ' tick.
