@@ -52,7 +52,7 @@ Partial Class frmMain
         Me.lblZaxis = New System.Windows.Forms.Label()
         Me.lblUaxis = New System.Windows.Forms.Label()
         Me.lblVaxis = New System.Windows.Forms.Label()
-        Me.btnNumber = New System.Windows.Forms.Label()
+        Me.lblBtnNumber = New System.Windows.Forms.Label()
         Me.lblNumBtns = New System.Windows.Forms.Label()
         Me.lblHat = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -262,15 +262,15 @@ Partial Class frmMain
         Me.lblVaxis.TabIndex = 11
         Me.lblVaxis.Text = "V Axis"
         '
-        'btnNumber
+        'lblBtnNumber
         '
-        Me.btnNumber.AutoSize = True
-        Me.btnNumber.Location = New System.Drawing.Point(991, 487)
-        Me.btnNumber.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.btnNumber.Name = "btnNumber"
-        Me.btnNumber.Size = New System.Drawing.Size(103, 17)
-        Me.btnNumber.TabIndex = 12
-        Me.btnNumber.Text = "Button Number"
+        Me.lblBtnNumber.AutoSize = True
+        Me.lblBtnNumber.Location = New System.Drawing.Point(991, 487)
+        Me.lblBtnNumber.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblBtnNumber.Name = "lblBtnNumber"
+        Me.lblBtnNumber.Size = New System.Drawing.Size(103, 17)
+        Me.lblBtnNumber.TabIndex = 12
+        Me.lblBtnNumber.Text = "Button Number"
         '
         'lblNumBtns
         '
@@ -332,7 +332,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.lblHat)
         Me.Controls.Add(Me.lblNumBtns)
-        Me.Controls.Add(Me.btnNumber)
+        Me.Controls.Add(Me.lblBtnNumber)
         Me.Controls.Add(Me.lblVaxis)
         Me.Controls.Add(Me.lblUaxis)
         Me.Controls.Add(Me.lblZaxis)
@@ -383,7 +383,7 @@ Partial Class frmMain
     Friend WithEvents lblZaxis As Label
     Friend WithEvents lblUaxis As Label
     Friend WithEvents lblVaxis As Label
-    Friend WithEvents btnNumber As Label
+    Friend WithEvents lblBtnNumber As Label
     Friend WithEvents lblNumBtns As Label
     Friend WithEvents lblHat As Label
     Friend WithEvents Label1 As Label

@@ -196,7 +196,7 @@ Public Class frmMain
         lblUaxis.Text = "U = " & Joypos1.dwUpos.ToString
         lblVaxis.Text = "V = " & Joypos1.dwVpos.ToString
 
-        btnNumber.Text = "Button Number = " & Joypos1.dwButtons.ToString
+        lblBtnNumber.Text = "Button Number = " & Joypos1.dwButtons.ToString
         lblNumBtns.Text = "Number Of Buttons" & vbCrLf & "Pressed = " & Joypos1.dwButtonNumber.ToString
 
         lblHat.Text = "Hat = " & (Joypos1.dwPOV / 100).ToString

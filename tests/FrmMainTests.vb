@@ -146,7 +146,7 @@ Public Class FrmMainTests
         Assert.Equal("T = 50000", form.lblZaxis.Text)
         Assert.Equal("U = 5", form.lblUaxis.Text)
         Assert.Equal("V = 6", form.lblVaxis.Text)
-        Assert.Equal("Button Number = 16", form.btnNumber.Text)
+        Assert.Equal("Button Number = 16", form.lblBtnNumber.Text)
         Assert.Equal("Number Of Buttons" & vbCrLf & "Pressed = 1", form.lblNumBtns.Text)
 
         SetGamepad(10000, 50000) ' and the hat centered
