@@ -164,9 +164,7 @@ Public Class frmMain
         ' rtbMonitor is touched; Close waits for that thread, so it must not wait for the UI thread.
         If Me.rtbMonitor.InvokeRequired Then
 
-            Dim x As New SetTextCallback(AddressOf ReceivedText)
-
-            BeginInvoke(x, New Object() {(text)})
+            BeginInvoke(New SetTextCallback(AddressOf ReceivedText), [text])
 
         Else
 
